@@ -3,7 +3,7 @@ Namespace Memory
 Public Class Spielfeld
     Private Bildzahl As String
     Private Sendung As String
-    Private BildBitmap(10) As Bitmap
+    Private BildBitmap(32) As Bitmap
     Private Karte As Karten
     Private erste As Karten
     Private alleKarten As New ArrayList
@@ -160,6 +160,7 @@ Public Class Spielfeld
             For Spieler As Short = 0 To Anzahl
                 Spielerpunkte(Spieler) = 0
             Next
+            Spieler = 0
             Label4.Text = ""
             Label4.Text = Spielernamen(0) & Label3.Text
             Label2.Text = "Score " & Spielerpunkte(0)
@@ -188,12 +189,12 @@ Public Class Spielfeld
         If Y = 4 Then _Size = 50
         If Y = 6 Then _Size = 35
         If Y = 8 Then _Size = 26
-        ' Picks X*Y/2 distinct picture numbers from Next(0, 11), which gives 0 to 10. Empty slots
+        ' Picks X*Y/2 distinct picture numbers from Next(0, 33), which gives 0 to 32. Empty slots
         ' still hold 0, so a draw of 0 is always redrawn. For 4×4 this is 8 pictures out of 1 to
-        ' 10.
+        ' 32; 8×8 takes all 32.
         For i As Short = 1 To CByte(X * Y) / 2
 lblZiehen:
-            intZahl = CType(zufall.Next(0, 11), Byte)
+            intZahl = CType(zufall.Next(0, 33), Byte)
             If Array.IndexOf(Bildchen, intZahl, 1, CByte(CByte(X * Y) / 2)) <> -1 Then GoTo lblZiehen
             Bildchen(i) = intZahl
             Bilder(i) = intZahl
