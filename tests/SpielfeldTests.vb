@@ -71,7 +71,7 @@ Public Class SpielfeldTests
         Ticken(Feld)
         Assert.False(Timer1(Feld).Enabled)
         Assert.All(Zwei, Sub(k) Assert.False(k._aufgedeckt))
-        Assert.All(Zwei, Sub(k) Assert.Same(Zwei(0)._Bild.Image, Dritte._Bild.Image))
+        Assert.All(Zwei, Sub(k) Assert.Same(Dritte._Bild.Image, k._Bild.Image))
         Assert.Equal("Ben's turn", Feld.Label4.Text)
         Assert.Equal("Score 0", Feld.Label2.Text)
         ' A new game starts with Anna, and her pair is scored to her.
