@@ -12,7 +12,7 @@ Public Class Spielerdaten
     Dim alleButton As New ArrayList
     Dim Meldung As String
 
-    Dim Name(4) As String
+    Dim geladeneNamen(4) As String
     Dim FILE_NAME As String = Form2.AppPath & "\Player.txt"
 
     Private Sub Spielerdaten_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -87,21 +87,19 @@ Public Class Spielerdaten
         Spielerfeld(4).Text = objStream.ReadLine()
         objStream.Close()
 
-        Name(0) = Spielerfeld(0).Text
-        Name(1) = Spielerfeld(1).Text
-        Name(2) = Spielerfeld(2).Text
-        Name(3) = Spielerfeld(3).Text
-        Name(4) = Spielerfeld(4).Text
+        geladeneNamen(0) = Spielerfeld(0).Text
+        geladeneNamen(1) = Spielerfeld(1).Text
+        geladeneNamen(2) = Spielerfeld(2).Text
+        geladeneNamen(3) = Spielerfeld(3).Text
+        geladeneNamen(4) = Spielerfeld(4).Text
     End Sub
 
-    Private Sub Form4_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
+    Private Sub Spielerdaten_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
         ' The file is saved before the question, whatever the answer.
         Call neuSchreiben()
         Dim a, b As Short
-        Dim x As Object
-        x = MsgBox(Label6.Text, MsgBoxStyle.YesNo Or MsgBoxStyle.Question, " Frage:")
         'Die ParameterFelder wieder einlesen
-        If x = MsgBoxResult.Yes Then
+        If MsgBox(Label6.Text, MsgBoxStyle.YesNo Or MsgBoxStyle.Question, " Frage:") = MsgBoxResult.Yes Then
             Spielfeld.neu = True
         Else
             Spielfeld.neu = False
@@ -120,8 +118,8 @@ Public Class Spielerdaten
         ' slots 0 and 1.
         For a = 0 To 4
             If Trim(Spielerfeld(a).Text) <> "" Then
-                Spielfeld.Spielernamen(0 + b) = Trim(Spielerfeld(a).Text)
-                Spielfeld.Spielerdevice(0 + b) = ComboFeld(a).Text
+                Spielfeld.Spielernamen(b) = Trim(Spielerfeld(a).Text)
+                Spielfeld.Spielerdevice(b) = ComboFeld(a).Text
                 b = b + 1
             End If
         Next
@@ -130,7 +128,7 @@ Public Class Spielerdaten
         Spielfeld.Anzahl = b - 1
     End Sub
 
-    Private Sub Form4_Deactivate(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Deactivate
+    Private Sub Spielerdaten_Deactivate(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Deactivate
         InputPanel1.Enabled = False
     End Sub
 
@@ -144,9 +142,9 @@ Public Class Spielerdaten
     End Sub
 
     Public Sub PictureBox_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Dim i As Object
+        Dim i As Short
         For i = 0 To 4
-            If ButtonFeld(i) Is CType(sender, PictureBox) Then
+            If ButtonFeld(i) Is sender Then
                 Spielerfeld(i).Text = ""
             End If
         Next
@@ -180,7 +178,7 @@ Public Class Spielerdaten
             ' player from this game but keeps the name in the file.
             If Spielerfeld(fsi).Text <> "" Then
                 objstream.WriteLine(Spielerfeld(fsi).Text)
-            Else : objstream.WriteLine(Name(fsi))
+            Else : objstream.WriteLine(geladeneNamen(fsi))
             End If
         Next
         objstream.Close()
