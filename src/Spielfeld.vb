@@ -19,7 +19,7 @@ Public Class Spielfeld
     Friend Shared Level As Short
     Friend Shared Sekunden As Short
     Friend Shared neu As Boolean
-    Friend Shared wahr As Boolean
+    Friend Shared alleGefunden As Boolean
     Friend Shared Ton As Boolean
     Friend Shared Sound As Boolean
     Friend Shared bereit As Boolean
@@ -33,8 +33,8 @@ Public Class Spielfeld
     Private Feld As String = ""
     Private FILE_NAME As String = Form2.AppPath() + "\Settings.dat"
     Private obStw As System.IO.StreamReader
-    Private obj As New MemRes.Lieferant
-    Private Deckel As Bitmap = obj.GetBildchen("Deckel.jpg")
+    Private Bildlieferant As New MemRes.Lieferant
+    Private Deckel As Bitmap = Bildlieferant.GetBildchen("Deckel.jpg")
     Private Kopie As Bitmap
     Public Shared Sub Main()
         Application.Run(New Spielfeld())
@@ -98,12 +98,12 @@ Public Class Spielfeld
         locked = False
         Spielerpunkte(Spieler) += 100
         Label2.Text = "Score " & Spielerpunkte(Spieler)
-        ' fertig sets wahr to True only when every pair is found. In that case its own sound plays
-        ' instead of the match sound.
-        wahr = False
+        ' fertig sets alleGefunden to True only when every pair is found. In that case its own sound
+        ' plays instead of the match sound.
+        alleGefunden = False
         Refresh()
         fertig()
-        If wahr = False Then PlaySound.Transaction(3)
+        If alleGefunden = False Then PlaySound.Transaction(3)
 
     End Sub
     Sub fertig()
@@ -111,15 +111,15 @@ Public Class Spielfeld
             ' One card not yet found is enough to show the game is not finished.
             If Karte._erraten = False Then Exit Sub
         Next
-        wahr = True
+        alleGefunden = True
         PlaySound.Transaction(4)
-        Dim test As Boolean = True
+        Dim Training As Boolean = True
         For i As Short = 0 To 4
             If Spielernamen(i) <> "" Then
-                test = False
+                Training = False
             End If
         Next
-        If test = False Then
+        If Training = False Then
             Dim Punkten As New Form2
             Punkten.TextBox2.Text = Spielernamen(0)
             Punkten.TextBox4.Text = Spielerpunkte(0)
@@ -157,8 +157,8 @@ Public Class Spielfeld
         Label4.Visible = False
         Label2.Visible = False
         If Spielernamen(0) <> "" Then
-            For Spieler As Short = 0 To Anzahl
-                Spielerpunkte(Spieler) = 0
+            For i As Short = 0 To Anzahl
+                Spielerpunkte(i) = 0
             Next
             Spieler = 0
             Label4.Text = ""
@@ -226,14 +226,14 @@ lblZiehen3:
             Bildchen2(i) = Bilder(Bildchen(i))
         Next
         Dim Feld(CByte(X * Y)) As PictureBox
-        Dim Label As String
+        Dim Bilddatei As String
         For f As Short = 1 To X
             For g As Byte = 1 To Y
                 ' The slot index is g + (f - 1) * X, with f as the column (Left) and g as the row
                 ' (Top). This fills 1 to X*Y only because X = Y. Example: in 4×4, f = 2 and g = 3
                 ' give slot 7.
-                Label = CStr(Bildchen2(g + (f - 1) * X)) & ".jpg"
-                BildBitmap(Bildchen2(g + (f - 1) * X)) = obj.GetBildchen(Label)
+                Bilddatei = CStr(Bildchen2(g + (f - 1) * X)) & ".jpg"
+                BildBitmap(Bildchen2(g + (f - 1) * X)) = Bildlieferant.GetBildchen(Bilddatei)
                 Feld(g + (f - 1) * X) = New PictureBox
                 With Feld(g + (f - 1) * X)
                     .Image = Deckel

@@ -86,10 +86,10 @@ Public Class SpielfeldTests
     Public Sub Letztes_Paar_beendet_das_Training()
         Dim Feld = Starten()
         For i = 1 To 8
-            Assert.False(Spielfeld.wahr)
+            Assert.False(Spielfeld.alleGefunden)
             Klicken(Paar(Feld))
         Next
-        Assert.True(Spielfeld.wahr)
+        Assert.True(Spielfeld.alleGefunden)
         Assert.Equal(800, Spielfeld.Spielerpunkte(0))
         Assert.False(Application.OpenForms.OfType(Of Form2)().Any())
     End Sub
