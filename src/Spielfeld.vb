@@ -161,7 +161,6 @@ Public Class Spielfeld
                 Spielerpunkte(i) = 0
             Next
             Spieler = 0
-            Label4.Text = ""
             Label4.Text = Spielernamen(0) & Label3.Text
             Label2.Text = "Score " & Spielerpunkte(0)
         Else : Label4.Text = "Training"
@@ -181,9 +180,9 @@ Public Class Spielfeld
         Refresh()
         ' Index 0 of these arrays is never filled, so each has one slot more than it needs: for
         ' 4×4, Bildchen has indices 0 to 8 and Bilder has 0 to 16.
-        Dim Bildchen(CByte(CByte(X * Y) / 2)) As Byte
-        Dim Bildchen2(CByte(CByte(X * Y) / 2)) As Byte
-        Dim Bilder(CByte(X * Y)) As Byte
+        Dim Bildchen(X * Y \ 2) As Byte
+        Dim Bildchen2(X * Y \ 2) As Byte
+        Dim Bilder(X * Y) As Byte
         Dim intZahl As Byte
         Dim zufall As System.Random = New System.Random(System.Environment.TickCount)
         If Y = 4 Then _Size = 50
@@ -192,40 +191,40 @@ Public Class Spielfeld
         ' Picks X*Y/2 distinct picture numbers from Next(0, 33), which gives 0 to 32. Empty slots
         ' still hold 0, so a draw of 0 is always redrawn. For 4×4 this is 8 pictures out of 1 to
         ' 32; 8×8 takes all 32.
-        For i As Short = 1 To CByte(X * Y) / 2
+        For i As Short = 1 To X * Y \ 2
 lblZiehen:
             intZahl = CType(zufall.Next(0, 33), Byte)
-            If Array.IndexOf(Bildchen, intZahl, 1, CByte(CByte(X * Y) / 2)) <> -1 Then GoTo lblZiehen
+            If Array.IndexOf(Bildchen, intZahl, 1, X * Y \ 2) <> -1 Then GoTo lblZiehen
             Bildchen(i) = intZahl
             Bilder(i) = intZahl
         Next
         ' Builds a random order of 1 to X*Y/2 by the same redraw rule.
-        For i As Short = 1 To CByte(X * Y) / 2
+        For i As Short = 1 To X * Y \ 2
 lblZiehen2:
-            intZahl = CType(zufall.Next(0, CByte(CByte(X * Y) / 2 + 1)), Byte)
-            If Array.IndexOf(Bildchen2, intZahl, 1, CByte(CByte(X * Y) / 2)) <> -1 Then GoTo lblZiehen2
+            intZahl = CType(zufall.Next(0, X * Y \ 2 + 1), Byte)
+            If Array.IndexOf(Bildchen2, intZahl, 1, X * Y \ 2) <> -1 Then GoTo lblZiehen2
             Bildchen2(i) = intZahl
         Next
         ' The second half of Bilder gets the first half again in the shuffled order, so each
         ' picture is in Bilder exactly twice. For 4×4, Bilder(9..16) holds the same 8 pictures as
         ' Bilder(1..8).
-        For i As Short = 1 To CByte(CByte(X * Y) / 2)
-            Bilder(i + CByte(CByte(X * Y) / 2)) = Bildchen(Bildchen2(i))
+        For i As Short = 1 To X * Y \ 2
+            Bilder(i + X * Y \ 2) = Bildchen(Bildchen2(i))
         Next
-        Bildchen = New Byte(CByte(X * Y)) {}
-        Bildchen2 = New Byte(CByte(X * Y)) {}
+        Bildchen = New Byte(X * Y) {}
+        Bildchen2 = New Byte(X * Y) {}
         ' Builds a random order of card positions 1 to X*Y. Bildchen2(i) then gets the picture
         ' stored at the i-th shuffled position.
-        For i As Short = 1 To CByte(X * Y)
+        For i As Short = 1 To X * Y
 lblZiehen3:
-            intZahl = CType(zufall.Next(0, CByte(X * Y) + 1), Byte)
-            If Array.IndexOf(Bildchen, intZahl, 1, CByte(X * Y)) <> -1 Then GoTo lblZiehen3
+            intZahl = CType(zufall.Next(0, X * Y + 1), Byte)
+            If Array.IndexOf(Bildchen, intZahl, 1, X * Y) <> -1 Then GoTo lblZiehen3
             Bildchen(i) = intZahl
         Next
-        For i As Short = CByte(X * Y) To 1 Step -1
+        For i As Short = X * Y To 1 Step -1
             Bildchen2(i) = Bilder(Bildchen(i))
         Next
-        Dim Feld(CByte(X * Y)) As PictureBox
+        Dim Feld(X * Y) As PictureBox
         Dim Bilddatei As String
         For f As Short = 1 To X
             For g As Byte = 1 To Y
@@ -256,12 +255,10 @@ lblZiehen3:
                     AddHandler .Click, _
                     AddressOf Me.Feld_MouseDown
                 End With
-                Dim nebenan As Object
-                nebenan = New Karten(f, g, Bildchen2(g + (f - 1) * X), _Size, Feld(g + (f - 1) * X), False, False)
-                alleKarten.Add(nebenan)
+                alleKarten.Add(New Karten(f, g, Bildchen2(g + (f - 1) * X), _Size, Feld(g + (f - 1) * X), False, False))
                 ' 100 / (X*Y) times the slot index reaches 100 at the last card. For 4×4 that is
                 ' 6.25 * 16.
-                ProgressBar1.Value = 100 / (CByte(X * Y)) * ((f - 1) * X + g)
+                ProgressBar1.Value = 100 / (X * Y) * ((f - 1) * X + g)
             Next
         Next
         Label1.Visible = False
@@ -290,7 +287,7 @@ lblZiehen3:
                     ' position.
                     If erste._Bild.Top = CType(sender, PictureBox).Top And erste._Bild.Left = CType(sender, PictureBox).Left And Karte._aufgedeckt = True Then Exit Sub
                 End If
-                If Karte._Bild Is CType(sender, PictureBox) Then
+                If Karte._Bild Is sender Then
                     Karte._Bild.Image = BildBitmap(Karte._Bildnummer)
                     Karte._aufgedeckt = True
                     Vergrössern()
@@ -326,7 +323,6 @@ lblZiehen3:
         Verkleinern(erste)
         PlaySound.Transaction(2)
         If Spielernamen(0) <> "" Then
-            Label4.Text = ""
             ' Spieler was already advanced in zurücklegen, so this shows the next player.
             Label4.Text = Spielernamen(Spieler) & Label3.Text
             Label2.Text = "Score " & Spielerpunkte(Spieler)
